@@ -57,7 +57,6 @@ Module mdlПараметры
 
     Public Const m_КнСловаря As Boolean = False
 
-#Enable Warning
     Public appVersion As String = "3.1"
     Public accVersionCur As String = ""
     Public accCodeBase As String = ""
